@@ -1,0 +1,52 @@
+''' <summary>
+''' The main window, its about box and the command line, against the cash drawer stand-in.
+''' </summary>
+<Collection("Drawer")>
+Public Class Form1Tests
+    Private ReadOnly drawer As DrawerFixture
+
+    Public Sub New(drawer As DrawerFixture)
+        Me.drawer = drawer
+        drawer.StorePort(DrawerFixture.Port)
+    End Sub
+
+    <Fact>
+    Public Sub StartShowsStoredPort()
+        Using form As New Form1()
+            form.Show()
+            Assert.Equal(DrawerFixture.Port, form.Controls("Label1").Text)
+        End Using
+    End Sub
+
+    <Theory>
+    <InlineData("Button1", "O")>
+    <InlineData("Button4", ChrW(27) & "5")>
+    Public Sub ButtonOpensDrawer(button As String, command As String)
+        Using form As New Form1()
+            form.Show()
+            CType(form.Controls(button), Button).PerformClick()
+            Assert.Equal(command, drawer.Received(command.Length))
+        End Using
+    End Sub
+
+    <Theory>
+    <InlineData("cd1", "O")>
+    <InlineData("cd2", ChrW(27) & "5")>
+    Public Sub ArgumentOpensDrawerAndEnds(argument As String, command As String)
+        Dim program = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Schubladenoeffner.exe")
+        Using run = Process.Start("mono", program & " " & argument)
+            Assert.True(run.WaitForExit(60000))
+            Assert.Equal(0, run.ExitCode)
+        End Using
+        Assert.Equal(command, drawer.Received(command.Length))
+    End Sub
+
+    <Fact>
+    Public Sub AboutBoxShowsProductAndVersion()
+        Using box As New AboutBox1()
+            box.Show()
+            Assert.Equal("Ixnotor Kassenschubladen Öffner", box.Controls("LabelProductName").Text)
+            Assert.Equal("Version " & GetType(Form1).Assembly.GetName().Version.ToString(), box.Controls("LabelVersion").Text)
+        End Using
+    End Sub
+End Class
