@@ -23,9 +23,13 @@ Public Class Form1
             SerialPort1.PortName = myKey.GetValue("Comport")
             ' The port is opened for each command and closed right after, so it is never held
             ' between openings.
-            SerialPort1.Open()
-            SerialPort1.Write(ChrW(79)) ' Kassendchublade öffnen
-            SerialPort1.Close()
+            Try
+                SerialPort1.Open()
+                SerialPort1.Write(ChrW(79)) ' Kassendchublade öffnen
+                SerialPort1.Close()
+            Catch ex As Exception
+                MessageBox.Show("COM PORT Fehler: " + ex.Message)
+            End Try
         End If
 
         If myKey IsNot Nothing Then myKey.Close()
@@ -55,20 +59,29 @@ Public Class Form1
 
             Label1.Text = myKey.GetValue("Comport")
             SerialPort1.PortName = myKey.GetValue("Comport")
+            myKey.Close()
 
 
             ' Command() is the whole argument string, so "cd1" matches only when it is the sole
             ' argument. The drawer then opens and the process ends before the form appears.
             If Command() = "cd1" Then
-                SerialPort1.Open()
-                SerialPort1.Write(ChrW(79)) ' Kassendchublade öffnen
-                SerialPort1.Close()
+                Try
+                    SerialPort1.Open()
+                    SerialPort1.Write(ChrW(79)) ' Kassendchublade öffnen
+                    SerialPort1.Close()
+                Catch ex As Exception
+                    MessageBox.Show("COM PORT Fehler: " + ex.Message)
+                End Try
                 End
             End If
             If Command() = "cd2" Then
-                SerialPort1.Open()
-                SerialPort1.Write(ChrW(27) + ChrW(53)) ' CD2 Kassendchublade öffnen
-                SerialPort1.Close()
+                Try
+                    SerialPort1.Open()
+                    SerialPort1.Write(ChrW(27) + ChrW(53)) ' CD2 Kassendchublade öffnen
+                    SerialPort1.Close()
+                Catch ex As Exception
+                    MessageBox.Show("COM PORT Fehler: " + ex.Message)
+                End Try
                 End
             End If
 
@@ -91,11 +104,15 @@ Public Class Form1
             SerialPort1.PortName = myKey.GetValue("Comport")
             ' This encoding stays on SerialPort1 for every later write from this form.
             SerialPort1.Encoding = ascEncoding
-            SerialPort1.Open()
+            Try
+                SerialPort1.Open()
 
-            SerialPort1.Write(ChrW(27) + ChrW(53)) ' CD2 Kassendchublade öffnen
+                SerialPort1.Write(ChrW(27) + ChrW(53)) ' CD2 Kassendchublade öffnen
 
-            SerialPort1.Close()
+                SerialPort1.Close()
+            Catch ex As Exception
+                MessageBox.Show("COM PORT Fehler: " + ex.Message)
+            End Try
         End If
 
         If myKey IsNot Nothing Then myKey.Close()

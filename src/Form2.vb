@@ -20,7 +20,8 @@ Public Class Form2
                 ' is shown instead.
                 myKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software", True)
 
-                myKey.CreateSubKey("Ixnotor\CashOpen")
+                myKey.CreateSubKey("Ixnotor\CashOpen").Close()
+                myKey.Close()
 
                 myKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\Ixnotor\CashOpen", True)
                 ' COM1 is stored as a default, so Form1 finds a value even if this dialog is
@@ -60,10 +61,20 @@ Public Class Form2
     Private Sub btnsave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnsave.Click
 
         Dim myKey As Microsoft.Win32.RegistryKey
-        myKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\Ixnotor\CashOpen", True)
         ' A port must be selected first, otherwise SelectedItem is Nothing.
-        myKey.SetValue("Comport", cboPorts.SelectedItem)
-        myKey.Close()
+        If cboPorts.SelectedItem Is Nothing Then
+            MessageBox.Show("Bitte COM PORT auswählen")
+            Return
+        End If
+        Try
+            ' Creates the key again if it is missing; without write access the exception is shown.
+            myKey = Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\Ixnotor\CashOpen")
+            myKey.SetValue("Comport", cboPorts.SelectedItem)
+            myKey.Close()
+        Catch ex As Exception
+            MessageBox.Show("Ex: " + ex.ToString + "Text: " + ex.Message)
+            Return
+        End Try
         DialogResult = Windows.Forms.DialogResult.OK
         Close()
     End Sub

@@ -47,6 +47,15 @@ Public Class DrawerFixture
         End Using
     End Function
 
+    ''' <summary>Runs action while xdotool waits for a message box and clicks its OK button; fails if none shows.</summary>
+    Public Shared Sub ConfirmMessage(action As Action)
+        Using click = Process.Start("timeout", "20 xdotool search --sync --onlyvisible --name ^OK$ mousemove --window %1 5 5 click 1")
+            action()
+            Assert.True(click.WaitForExit(30000))
+            Assert.Equal(0, click.ExitCode)
+        End Using
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         drawer.Kill()
         File.Delete(Port)

@@ -30,6 +30,17 @@ Public Class Form1Tests
     End Sub
 
     <Theory>
+    <InlineData("Button1")>
+    <InlineData("Button4")>
+    Public Sub ButtonWithAbsentPortShowsMessage(button As String)
+        drawer.StorePort("/dev/ttyUSB99")
+        Using form As New Form1()
+            form.Show()
+            DrawerFixture.ConfirmMessage(Sub() CType(form.Controls(button), Button).PerformClick())
+        End Using
+    End Sub
+
+    <Theory>
     <InlineData("cd1", "O")>
     <InlineData("cd2", ChrW(27) & "5")>
     Public Sub ArgumentOpensDrawerAndEnds(argument As String, command As String)
@@ -39,6 +50,16 @@ Public Class Form1Tests
             Assert.Equal(0, run.ExitCode)
         End Using
         Assert.Equal(command, drawer.Received(command.Length))
+    End Sub
+
+    <Theory>
+    <InlineData("cd1")>
+    <InlineData("cd2")>
+    Public Sub ArgumentWithAbsentPortShowsMessageAndEnds(argument As String)
+        drawer.StorePort("/dev/ttyUSB99")
+        Dim run As Process = Nothing
+        DrawerFixture.ConfirmMessage(Sub() run = Process.Start("mono", Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Schubladenoeffner.exe") & " " & argument))
+        Assert.True(run.WaitForExit(60000))
     End Sub
 
     <Fact>

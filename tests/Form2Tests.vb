@@ -40,6 +40,28 @@ Public Class Form2Tests
     End Sub
 
     <Fact>
+    Public Sub SpeichernWithoutSelectionStoresNothing()
+        drawer.StorePort("COM1")
+        Using dialog As New Form2()
+            dialog.Show()
+            DrawerFixture.ConfirmMessage(Sub() CType(dialog.Controls("btnsave"), Button).PerformClick())
+            Assert.Equal(DialogResult.None, dialog.DialogResult)
+        End Using
+        Assert.Equal("COM1", drawer.StoredPort())
+    End Sub
+
+    <Fact>
+    Public Sub SpeichernCreatesKeyRemovedMeanwhile()
+        Using dialog As New Form2()
+            dialog.Show()
+            Registry.LocalMachine.DeleteSubKeyTree("Software\Ixnotor\CashOpen")
+            CType(dialog.Controls("cboPorts"), ComboBox).SelectedItem = DrawerFixture.Port
+            CType(dialog.Controls("btnsave"), Button).PerformClick()
+        End Using
+        Assert.Equal(DrawerFixture.Port, drawer.StoredPort())
+    End Sub
+
+    <Fact>
     Public Sub AbbrechenClosesAndStoresNothing()
         drawer.StorePort("COM1")
         Dim dialog As New Form2()
