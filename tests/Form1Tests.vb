@@ -4,6 +4,7 @@
 <Collection("Drawer")>
 Public Class Form1Tests
     Private ReadOnly drawer As DrawerFixture
+    Private ReadOnly program As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Schubladenoeffner.exe")
 
     Public Sub New(drawer As DrawerFixture)
         Me.drawer = drawer
@@ -44,7 +45,6 @@ Public Class Form1Tests
     <InlineData("cd1", "O")>
     <InlineData("cd2", ChrW(27) & "5")>
     Public Sub ArgumentOpensDrawerAndEnds(argument As String, command As String)
-        Dim program = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Schubladenoeffner.exe")
         Using run = Process.Start("mono", program & " " & argument)
             Assert.True(run.WaitForExit(60000))
             Assert.Equal(0, run.ExitCode)
@@ -58,7 +58,7 @@ Public Class Form1Tests
     Public Sub ArgumentWithAbsentPortShowsMessageAndEnds(argument As String)
         drawer.StorePort("/dev/ttyUSB99")
         Dim run As Process = Nothing
-        DrawerFixture.ConfirmMessage(Sub() run = Process.Start("mono", Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Schubladenoeffner.exe") & " " & argument))
+        DrawerFixture.ConfirmMessage(Sub() run = Process.Start("mono", program & " " & argument))
         Assert.True(run.WaitForExit(60000))
     End Sub
 
