@@ -37,7 +37,7 @@ Public Class Form1
     End Sub
 
 
-    Private Sub Button2_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Form2.ShowDialog()
     End Sub
 
