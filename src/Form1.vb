@@ -91,9 +91,6 @@ Public Class Form1
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
 
         Dim myKey As Microsoft.Win32.RegistryKey
-        Dim ascEncoding As System.Text.Encoding
-
-        ascEncoding = System.Text.Encoding.ASCII
 
         myKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\Ixnotor\CashOpen")
 
@@ -103,7 +100,7 @@ Public Class Form1
 
             SerialPort1.PortName = myKey.GetValue("Comport")
             ' This encoding stays on SerialPort1 for every later write from this form.
-            SerialPort1.Encoding = ascEncoding
+            SerialPort1.Encoding = System.Text.Encoding.ASCII
             Try
                 SerialPort1.Open()
 
